@@ -1,0 +1,124 @@
+Imports System.IO
+
+Public Class form1
+
+   Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles getBtn.Click
+      Dim Y As Integer = 0
+      Dim X As Integer = 0
+      Dim imageLen As Long
+      Dim clr As System.Drawing.Color
+      Dim r As String
+      Dim d As Integer
+      Dim val2 As Long
+
+      imageLen = -1
+      On Error Resume Next
+      ' If FileLen raises, Resume Next skips the assignment and the -1 set above marks the file as
+      ' missing.
+      imageLen = FileLen(imageTxt.Text)
+      If imageLen = -1 Then
+         MsgBox("The image you entered does not exist")
+      ElseIf saveTxt.Text = "" Then
+         MsgBox("Please select a location to save the file to.")
+      Else
+         MsgBox("Warning: Large images may take time. This will ask you to save and say done when finished.")
+         Dim image As Bitmap
+         Dim width As Integer
+         Dim height As Integer
+         image = New Bitmap(imageTxt.Text)
+         width = image.Width
+         height = image.Height
+         Dim number_pixels As Integer
+         number_pixels = width * height
+         Dim index As Integer
+         Dim cur_pixel As Integer
+         index = 0
+         Dim line As StreamWriter
+         line = New StreamWriter(saveTxt.Text)
+         Do While Y < height
+            Do While X < width
+               ' The / operator divides as Double, so this runs from 0 to 99 across the image. The
+               ' last pixel's index is one less than number_pixels, so 100 is never shown by this
+               ' loop.
+               cur_pixel = (index / number_pixels) * 100
+               progBar.Value = cur_pixel
+               percentTxt.Text = cur_pixel.ToString & "%"
+                  clr = image.GetPixel(X, Y)
+                  r = clr.ToString
+                  d = Len(r)
+                  d = d - 1
+                  ' Color.ToString gives e.g. "Color [A=255, R=10, G=20, B=30]". Starting at
+                  ' character 8 drops "Color [", and the next step drops the closing "]".
+                  r = Mid(r, 8, d)
+                  d = Len(r) - 1
+                  r = Mid(r, 1, d)
+                  ' A comma goes after each "A=", "R=", "G=" and "B=" label, so the example line
+                  ' becomes "A=,255, R=,10, G=,20, B=,30".
+                  r = Mid(r, 1, 2) & "," & Mid(r, 3, d)
+                  Dim number As Integer
+                  number = InStr(r, "R=")
+                  d = Len(r)
+                  r = Mid(r, 1, number + 1) & "," & Mid(r, number + 2, d)
+
+                  Dim number2 As Integer
+                  number2 = InStr(r, "G=")
+                  d = Len(r)
+                  r = Mid(r, 1, number2 + 1) & "," & Mid(r, number2 + 2, d)
+
+                  Dim number3 As Integer
+                  number3 = InStr(r, "B=")
+                  d = Len(r)
+                  r = Mid(r, 1, number3 + 1) & "," & Mid(r, number3 + 2, d)
+
+                  index = index + 1
+
+                  val2 = index
+                  X = X + 1
+
+                  line.WriteLine(r.ToString())
+                  ' Lets the progress bar and label repaint while this loop holds the UI thread.
+                  System.Windows.Forms.Application.DoEvents()
+
+
+            Loop
+            ' X is declared outside the loops, so it must be reset before each new row.
+            X = 0
+            Y = Y + 1
+
+         Loop
+
+         line.Close()
+         MsgBox("Done")
+      End If
+   End Sub
+
+   Private Sub browseBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imageBrowseBtn.Click
+      Dim imgFileName As String
+      openFD.InitialDirectory = "C:\"
+      openFD.FileName = ""
+      openFD.Title = "Choose an Image to Get Values From."
+      openFD.Filter = "Jpeg|*.jpg|Tiff|*.TIFF|Targa|*.TGA|PNG|*.PNG|BMP|*.BMP|All files (*.*)|*.*"
+      openFD.ShowDialog()
+      imgFileName = openFD.FileName
+      imageTxt.Text = imgFileName
+   End Sub
+
+   Private Sub saveBrowseBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles saveBrowseBtn.Click
+      Dim saveFileName As String
+      Dim result As System.Windows.Forms.DialogResult
+      Dim f As New SaveFileDialog
+      saveFD.InitialDirectory = "C:\"
+      saveFD.Title = "Save File As."
+      saveFD.Filter = "Text|*.txt|All files (*.*)|*.*"
+
+      saveFD.OverwritePrompt = True
+      result = saveFD.ShowDialog()
+      If (result = DialogResult.OK) Then
+      Else
+
+      End If
+      saveFileName = saveFD.FileName
+      saveTxt.Text = saveFileName
+   End Sub
+
+End Class
