@@ -37,6 +37,14 @@ Public Class form1Tests
       Return IO.Path.Combine(IO.Path.GetTempPath(), "rgbtest-" & Guid.NewGuid().ToString("N") & name)
    End Function
 
+   Private Shared Function BlankImage() As String
+      Dim path = TempPath(".png")
+      Using image As New Bitmap(1, 1)
+         image.Save(path, Imaging.ImageFormat.Png)
+      End Using
+      Return path
+   End Function
+
    <Fact>
    Public Sub StartOpensForm1()
       Dim title As String = Nothing
@@ -86,10 +94,7 @@ Public Class form1Tests
 
    <Fact>
    Public Sub WriteToFileWarnsAndWritesNothing()
-      Dim imagePath = TempPath(".png"), savePath = TempPath(".txt")
-      Using image As New Bitmap(1, 1)
-         image.Save(imagePath, Imaging.ImageFormat.Png)
-      End Using
+      Dim imagePath = BlankImage(), savePath = TempPath(".txt")
       Using form As New form1
          form.Show()
          ' An image that does not exist.
@@ -106,10 +111,7 @@ Public Class form1Tests
 
    <Fact>
    Public Sub BrowseForTheImageFillsImageLocation()
-      Dim imagePath = TempPath(".png")
-      Using image As New Bitmap(1, 1)
-         image.Save(imagePath, Imaging.ImageFormat.Png)
-      End Using
+      Dim imagePath = BlankImage()
       Using form As New form1
          form.Show()
          Press(form, "imageBrowseBtn", ChooseFile(imagePath))
