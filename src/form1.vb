@@ -16,6 +16,7 @@ Public Class form1
       ' If FileLen raises, Resume Next skips the assignment and the -1 set above marks the file as
       ' missing.
       imageLen = FileLen(imageTxt.Text)
+      On Error GoTo writeFailed
       If imageLen = -1 Then
          MsgBox("The image you entered does not exist")
       ElseIf saveTxt.Text = "" Then
@@ -88,8 +89,12 @@ Public Class form1
          Loop
 
          line.Close()
+         image.Dispose()
          MsgBox("Done")
       End If
+      Exit Sub
+writeFailed:
+      MsgBox("The file could not be written: " & Err.Description)
    End Sub
 
    Private Sub browseBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imageBrowseBtn.Click

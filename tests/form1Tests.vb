@@ -94,13 +94,18 @@ Public Class form1Tests
 
    <Fact>
    Public Sub WriteToFileWarnsAndWritesNothing()
-      Dim imagePath = BlankImage(), savePath = TempPath(".txt")
+      Dim imagePath = BlankImage(), savePath = TempPath(".txt"), notImage = TempPath(".png")
+      IO.File.WriteAllText(notImage, "not an image")
       Using form As New form1
          form.Show()
          ' An image that does not exist.
          form.Controls("imageTxt").Text = TempPath(".png")
          form.Controls("saveTxt").Text = savePath
          Assert.Equal(1, Press(form, "getBtn", CloseIt))
+         Assert.False(IO.File.Exists(savePath))
+         ' A file that is not an image: the warning, then the error instead of "Done".
+         form.Controls("imageTxt").Text = notImage
+         Assert.Equal(2, Press(form, "getBtn", CloseIt))
          Assert.False(IO.File.Exists(savePath))
          ' No save location.
          form.Controls("imageTxt").Text = imagePath
