@@ -2,7 +2,7 @@ Imports System.IO
 
 Public Class form1
 
-   Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles getBtn.Click
+   Private Sub getBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles getBtn.Click
       Dim Y As Integer = 0
       Dim X As Integer = 0
       Dim imageLen As Long
@@ -97,7 +97,7 @@ writeFailed:
       MsgBox("The file could not be written: " & Err.Description)
    End Sub
 
-   Private Sub browseBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imageBrowseBtn.Click
+   Private Sub imageBrowseBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imageBrowseBtn.Click
       Dim imgFileName As String
       openFD.InitialDirectory = "C:\"
       openFD.FileName = ""
