@@ -9,7 +9,6 @@ Public Class form1
       Dim clr As System.Drawing.Color
       Dim r As String
       Dim d As Integer
-      Dim val2 As Long
 
       imageLen = -1
       On Error Resume Next
@@ -73,10 +72,9 @@ Public Class form1
 
                   index = index + 1
 
-                  val2 = index
                   X = X + 1
 
-                  line.WriteLine(r.ToString())
+                  line.WriteLine(r)
                   ' Lets the progress bar and label repaint while this loop holds the UI thread.
                   System.Windows.Forms.Application.DoEvents()
 
@@ -111,7 +109,6 @@ writeFailed:
    Private Sub saveBrowseBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles saveBrowseBtn.Click
       Dim saveFileName As String
       Dim result As System.Windows.Forms.DialogResult
-      Dim f As New SaveFileDialog
       saveFD.InitialDirectory = "C:\"
       saveFD.Title = "Save File As."
       saveFD.Filter = "Text|*.txt|All files (*.*)|*.*"
