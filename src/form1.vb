@@ -31,18 +31,18 @@ Public Class form1
          Dim number_pixels As Integer
          number_pixels = width * height
          Dim index As Integer
-         Dim cur_pixel As Integer
+         Dim percentDone As Integer
          index = 0
-         Dim line As StreamWriter
-         line = New StreamWriter(saveTxt.Text)
+         Dim writer As StreamWriter
+         writer = New StreamWriter(saveTxt.Text)
          Do While Y < height
             Do While X < width
                ' The / operator divides as Double, so this runs from 0 to 99 across the image. The
                ' last pixel's index is one less than number_pixels, so 100 is never shown by this
                ' loop.
-               cur_pixel = (index / number_pixels) * 100
-               progBar.Value = cur_pixel
-               percentTxt.Text = cur_pixel.ToString & "%"
+               percentDone = (index / number_pixels) * 100
+               progBar.Value = percentDone
+               percentTxt.Text = percentDone.ToString & "%"
                   clr = image.GetPixel(X, Y)
                   r = clr.ToString
                   d = Len(r)
@@ -55,26 +55,26 @@ Public Class form1
                   ' A comma goes after each "A=", "R=", "G=" and "B=" label, so the example line
                   ' becomes "A=,255, R=,10, G=,20, B=,30".
                   r = Mid(r, 1, 2) & "," & Mid(r, 3, d)
-                  Dim number As Integer
-                  number = InStr(r, "R=")
+                  Dim rPosition As Integer
+                  rPosition = InStr(r, "R=")
                   d = Len(r)
-                  r = Mid(r, 1, number + 1) & "," & Mid(r, number + 2, d)
+                  r = Mid(r, 1, rPosition + 1) & "," & Mid(r, rPosition + 2, d)
 
-                  Dim number2 As Integer
-                  number2 = InStr(r, "G=")
+                  Dim gPosition As Integer
+                  gPosition = InStr(r, "G=")
                   d = Len(r)
-                  r = Mid(r, 1, number2 + 1) & "," & Mid(r, number2 + 2, d)
+                  r = Mid(r, 1, gPosition + 1) & "," & Mid(r, gPosition + 2, d)
 
-                  Dim number3 As Integer
-                  number3 = InStr(r, "B=")
+                  Dim bPosition As Integer
+                  bPosition = InStr(r, "B=")
                   d = Len(r)
-                  r = Mid(r, 1, number3 + 1) & "," & Mid(r, number3 + 2, d)
+                  r = Mid(r, 1, bPosition + 1) & "," & Mid(r, bPosition + 2, d)
 
                   index = index + 1
 
                   X = X + 1
 
-                  line.WriteLine(r)
+                  writer.WriteLine(r)
                   ' Lets the progress bar and label repaint while this loop holds the UI thread.
                   System.Windows.Forms.Application.DoEvents()
 
@@ -86,7 +86,7 @@ Public Class form1
 
          Loop
 
-         line.Close()
+         writer.Close()
          image.Dispose()
          MsgBox("Done")
       End If
