@@ -7,7 +7,7 @@ Public Class form1
       Dim X As Integer = 0
       Dim imageLen As Long
       Dim clr As System.Drawing.Color
-      Dim r As String
+      Dim pixelText As String
       Dim d As Integer
 
       imageLen = -1
@@ -44,37 +44,37 @@ Public Class form1
                progBar.Value = percentDone
                percentTxt.Text = percentDone.ToString & "%"
                   clr = image.GetPixel(X, Y)
-                  r = clr.ToString
-                  d = Len(r)
+                  pixelText = clr.ToString
+                  d = Len(pixelText)
                   d = d - 1
                   ' Color.ToString gives e.g. "Color [A=255, R=10, G=20, B=30]". Starting at
                   ' character 8 drops "Color [", and the next step drops the closing "]".
-                  r = Mid(r, 8, d)
-                  d = Len(r) - 1
-                  r = Mid(r, 1, d)
+                  pixelText = Mid(pixelText, 8, d)
+                  d = Len(pixelText) - 1
+                  pixelText = Mid(pixelText, 1, d)
                   ' A comma goes after each "A=", "R=", "G=" and "B=" label, so the example line
                   ' becomes "A=,255, R=,10, G=,20, B=,30".
-                  r = Mid(r, 1, 2) & "," & Mid(r, 3, d)
+                  pixelText = Mid(pixelText, 1, 2) & "," & Mid(pixelText, 3, d)
                   Dim rPosition As Integer
-                  rPosition = InStr(r, "R=")
-                  d = Len(r)
-                  r = Mid(r, 1, rPosition + 1) & "," & Mid(r, rPosition + 2, d)
+                  rPosition = InStr(pixelText, "R=")
+                  d = Len(pixelText)
+                  pixelText = Mid(pixelText, 1, rPosition + 1) & "," & Mid(pixelText, rPosition + 2, d)
 
                   Dim gPosition As Integer
-                  gPosition = InStr(r, "G=")
-                  d = Len(r)
-                  r = Mid(r, 1, gPosition + 1) & "," & Mid(r, gPosition + 2, d)
+                  gPosition = InStr(pixelText, "G=")
+                  d = Len(pixelText)
+                  pixelText = Mid(pixelText, 1, gPosition + 1) & "," & Mid(pixelText, gPosition + 2, d)
 
                   Dim bPosition As Integer
-                  bPosition = InStr(r, "B=")
-                  d = Len(r)
-                  r = Mid(r, 1, bPosition + 1) & "," & Mid(r, bPosition + 2, d)
+                  bPosition = InStr(pixelText, "B=")
+                  d = Len(pixelText)
+                  pixelText = Mid(pixelText, 1, bPosition + 1) & "," & Mid(pixelText, bPosition + 2, d)
 
                   index = index + 1
 
                   X = X + 1
 
-                  writer.WriteLine(r)
+                  writer.WriteLine(pixelText)
                   ' Lets the progress bar and label repaint while this loop holds the UI thread.
                   System.Windows.Forms.Application.DoEvents()
 
